@@ -48,7 +48,9 @@ Public Class Form1
             Dim f As Font
             Dim fontsize As Single = CSng(fontsizes.SelectedItem)
             f = New Font("PD3W", fontsize, FontStyle.Regular)
+            Dim oldFont As Font = barcode1.Font
             barcode1.Font = f
+            If barcode1.Font Is f Then oldFont.Dispose() Else f.Dispose()
         End If
 
         barcode1.Text = Pdfnet1.Barcode()
@@ -75,10 +77,9 @@ Public Class Form1
 
     Private Sub print_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print_button.Click
         Try
-            AddHandler PrintDocument1.PrintPage, AddressOf PrintDocument1_PrintPage
             PrintDocument1.Print()
         Catch ex As Exception
-            MessageBox.Show("An error occurred while printing", ex.ToString())
+            MessageBox.Show(ex.ToString(), "An error occurred while printing")
         End Try
     End Sub
 
@@ -89,6 +90,8 @@ Public Class Form1
         ' Document units are 1/300 inch, so (100, 300) is 1/3 inch from the left and 1 inch down.
         e.Graphics.PageUnit = GraphicsUnit.Document
         e.Graphics.DrawString(str, myFont, myBrush, 100, 300)
+        myFont.Dispose()
+        myBrush.Dispose()
         e.HasMorePages = False
     End Sub
 
