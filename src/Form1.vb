@@ -104,8 +104,6 @@ Public Class Form1
     End Sub
 
     Private Sub ButtonDecode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDecode.Click
-        Dim s As String
-        s = barcode1.Text
         outtext.Text = Pdfnet1.BarDecode(barcode1.Text)
 
     End Sub
