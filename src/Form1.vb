@@ -86,10 +86,9 @@ Public Class Form1
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim myFont As Font = New Font("PD3W", CSng(fontsizes.SelectedItem), FontStyle.Regular)
         Dim myBrush As Brush = New SolidBrush(Color.Black)
-        Dim str As String = barcode1.Text
         ' Document units are 1/300 inch, so (100, 300) is 1/3 inch from the left and 1 inch down.
         e.Graphics.PageUnit = GraphicsUnit.Document
-        e.Graphics.DrawString(str, myFont, myBrush, 100, 300)
+        e.Graphics.DrawString(barcode1.Text, myFont, myBrush, 100, 300)
         myFont.Dispose()
         myBrush.Dispose()
         e.HasMorePages = False
